@@ -1,0 +1,145 @@
+Imports System.IO
+Imports System.IO.Ports
+
+Partial Public NotInheritable Class MainForm
+    Inherits Form
+
+    Private Sub ReadFrame(ByVal flag As Boolean)
+        If Me.InvokeRequired Then
+            ' Timer callbacks arrive off the UI thread, and this method updates controls, so it
+            ' re-enters itself on the UI thread and blocks until that call finishes.
+            Me.Invoke(New StateChangedHandler(AddressOf Me.ReadFrame), flag)
+        Else
+            Me.Comms.StartDate = DateTime.Now
+            If Me.SerialPort1.IsOpen Then
+                Me.FrameLength = CUShort(Me.SerialPort1.BytesToRead)
+                ' Only a reply whose byte count matches ExpansionCount is parsed. Anything else is
+                ' discarded so that leftover bytes do not merge with the next reply.
+                If Me.FrameLength = Me.ExpansionCount Then
+                    Me.FrameBuffer = New Byte(Me.FrameLength - IntConstants.GetInt32(280)) {}
+                    Me.SerialPort1.Read(Me.FrameBuffer, IntConstants.GetInt32(288), Me.FrameLength)
+                    ' The checksum covers the frame minus its trailing checksum bytes. Those two
+                    ' bytes are then shifted and OR'd into one value to compare against it.
+                    Me.Config.CalculatedCrc = CUShort(Me.Config.ComputeCrc(Me.FrameBuffer, CUShort(Me.FrameLength - IntConstants.GetInt32(292))))
+                    Me.Config.ReceivedCrc = Me.FrameBuffer(Me.FrameLength - IntConstants.GetInt32(296))
+                    Me.Config.ReceivedCrc <<= IntConstants.GetInt32(300)
+                    Me.Config.ReceivedCrc = Me.Config.ReceivedCrc Or Me.FrameBuffer(Me.FrameLength - IntConstants.GetInt32(304))
+                    If Me.Config.CalculatedCrc = Me.Config.ReceivedCrc Then
+                        ' Each reading is two frame bytes joined into one word and divided by a
+                        ' scale constant.
+                        Me.FirstWord = Me.FrameBuffer(IntConstants.GetInt32(308))
+                        Me.PositionY = Me.FrameBuffer(IntConstants.GetInt32(312))
+                        Me.FirstWord <<= IntConstants.GetInt32(316)
+                        Me.OffsetValue = CSng((Me.FirstWord Or Me.PositionY) / IntConstants.GetDouble(320))
+                        Me.FirstWord = Me.FrameBuffer(IntConstants.GetInt32(328))
+                        Me.PositionY = Me.FrameBuffer(IntConstants.GetInt32(332))
+                        Me.FirstWord <<= IntConstants.GetInt32(336)
+                        Me.GainFactor = CSng((Me.FirstWord Or Me.PositionY) / IntConstants.GetDouble(340))
+                        Me.Text02.Text = Format(Me.OffsetValue, ResourceStrings.GetString(189)).ToString()
+                        Me.Text03.Text = Format(Me.GainFactor, ResourceStrings.GetString(189)).ToString()
+                        If Me.AutoPlay Then
+                            Me.LastMessage = Format(Me.PlayIndex, ResourceStrings.GetString(202)) & Format(Me.Comms.StartDate, ResourceStrings.GetString(219))
+                            Me.LastMessage &= ResourceStrings.GetString(276) & Format(Me.GainFactor, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(287) & Format(Me.OffsetValue, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(300)
+                            Me.PlayIndex += IntConstants.GetInt32(376)
+                            If Me.PlayIndex >= IntConstants.GetInt32(380) Then
+                                Me.PlayIndex = IntConstants.GetInt32(384)
+                            End If
+                            ' A failed log write is ignored so that polling and display keep
+                            ' running.
+                            Try
+                                File.AppendAllText(Me.StatusText, Me.LastMessage)
+                            Catch ex As Exception
+                            End Try
+                        End If
+                    Else
+                        ' On a checksum mismatch the previous readings are kept.
+                        MessageBox.Show(ResourceStrings.GetString(305))
+                    End If
+                Else
+                    Me.SerialPort1.DiscardInBuffer()
+                End If
+            End If
+            Try
+                ' This runs on every tick, even with no reply or a bad one, so the chart repeats
+                ' the last values in that case.
+                Me.Comms.AddSample(Me.OffsetValue, Me.GainFactor)
+            Catch ex2 As Exception
+            End Try
+            ' The next request goes out only after this read, so its reply is read on the
+            ' following tick.
+            If Me.SerialPort1.IsOpen Then
+                If Me.ProtocolType = 0 Then
+                    Me.Config.SendRequest(Me.FileSaveMode, Me.Config.PrimaryFunction, CUShort(IntConstants.GetInt32(388)), CUShort(IntConstants.GetInt32(392)))
+                Else
+                    Me.ProtocolType = CByte(IntConstants.GetInt32(396))
+                    Me.Config.SendRequest(Me.FileSaveMode, Me.Config.SecondaryFunction, CUShort(IntConstants.GetInt32(400)), CUShort(IntConstants.GetInt32(404)))
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+        MainForm.ActiveForm = Me
+        Try
+            Me.Comms.BuildChart()
+            Me.Comms.UpdateSeries()
+            Me.PortName = Application.StartupPath.ToString() & ResourceStrings.GetString(324)
+            If Not Directory.Exists(Me.PortName) Then
+                Directory.CreateDirectory(Me.PortName)
+            End If
+        Catch ex As Exception
+        End Try
+        Try
+            For Each port As String In SerialPort.GetPortNames()
+                Me.ComboBox6.Items.Add(port)
+            Next
+            ' Throws if the index is beyond the listed ports, including when there are none. The
+            ' handler below reports that.
+            Me.ComboBox6.SelectedIndex = IntConstants.GetInt32(416)
+        Catch ex2 As Exception
+            MessageBox.Show(ResourceStrings.GetString(343))
+        End Try
+        Me.PollTimer = New Threading.Timer(Me.PollCallback, IntConstants.GetInt32(420) <> 0, IntConstants.GetInt32(424), Me.SampleInterval)
+        ' This replaces the due time and period given to the constructor.
+        Me.PollTimer.Change(IntConstants.GetInt32(428), IntConstants.GetInt32(432))
+        ' One immediate call on the UI thread sends the first request before the timer's first
+        ' tick.
+        Me.ReadFrame(IntConstants.GetInt32(436) <> 0)
+    End Sub
+
+    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        Try
+            ' The timer is stopped and disposed only in this case. Errors are ignored so that
+            ' closing continues.
+            If Me.SensorOffset = IntConstants.GetInt32(440) Then
+                Me.PollTimer.Change(IntConstants.GetInt32(444), IntConstants.GetInt32(448))
+                Me.PollTimer.Dispose()
+            End If
+        Catch ex As Exception
+        End Try
+        Try
+            My.Forms.Form2.Close()
+            My.Forms.Form3.Close()
+        Catch ex2 As Exception
+        End Try
+    End Sub
+
+    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As EventArgs)
+        ' The port is closed before the list is rebuilt, and the display falls back to the saved
+        ' setting.
+        If Me.SerialPort1.IsOpen Then
+            Me.SerialPort1.Close()
+            Me.Text01.Text = CStr(My.Settings.Item(ResourceStrings.GetString(128)))
+        End If
+        Me.ComboBox6.Items.Clear()
+        For Each port As String In SerialPort.GetPortNames()
+            Me.ComboBox6.Items.Add(port)
+        Next
+        If Me.ComboBox6.Items.Count > IntConstants.GetInt32(460) Then
+            Me.ComboBox6.SelectedIndex = IntConstants.GetInt32(464)
+            MessageBox.Show(ResourceStrings.GetString(438), ResourceStrings.GetString(497))
+        ElseIf Me.ComboBox6.Items.Count = 0 Then
+            MessageBox.Show(ResourceStrings.GetString(520))
+        End If
+    End Sub
+End Class

@@ -1,0 +1,135 @@
+Imports System.IO.Ports
+Imports System.Threading
+Imports System.ComponentModel
+Imports System.Runtime.InteropServices
+
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public NotInheritable Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Shadows hides Form.ActiveForm, so MainForm.ActiveForm reads this shared field and not the
+    ''' window that has focus; one value per process.
+    ''' </summary>
+    Public Shared Shadows ActiveForm As MainForm
+    Public Config As AppConfig = New AppConfig()
+    Dim Comms As SerialLink = New SerialLink()
+    Dim PollTimer As System.Threading.Timer
+    ''' <summary>
+    ''' System.Threading.Timer runs this callback on a thread-pool thread, so HandleMessage must
+    ''' marshal to the UI thread before touching controls.
+    ''' </summary>
+    Dim PollCallback As TimerCallback = New TimerCallback(AddressOf HandleMessage)
+    ''' <summary>
+    ''' Shared fields are common to every MainForm instance, not per window.
+    ''' </summary>
+    Dim Shared DefaultMode As Byte
+    ''' <summary>
+    ''' These initializers run before the constructor body; CByte throws OverflowException for a
+    ''' stored value outside 0 to 255, which aborts form construction.
+    ''' </summary>
+    Public SensorId As Byte = CByte(RegisterReader.GetValue(3512))
+    Public BaudIndex As Byte = CByte(RegisterReader.GetValue(3516))
+    Public ObjectThreshold As Byte = CByte(RegisterReader.GetValue(3520))
+    Dim Shared LastCommand As Byte
+    Dim Shared ErrorCode As Byte
+    Dim Shared ReadyFlag As Byte
+    Dim SensorOffset As Byte = CByte(RegisterReader.GetValue(3524))
+    Dim Shared MaxLimit As UShort
+    Dim Shared MinLimit As UShort
+    ''' <summary>
+    ''' CUShort accepts only 0 to 65535; anything else throws here.
+    ''' </summary>
+    Dim SampleInterval As UShort = CUShort(RegisterReader.GetValue(3528))
+    Dim GainFactor As Single
+    Dim OffsetValue As Single
+    Public FrameLength As UShort
+    Public FrameBuffer As Byte()
+    Public ExpansionCount As Integer
+
+    Public FirstWord As Short
+    Public PositionY As Short
+    Public FileSaveMode As Byte = CByte(RegisterReader.GetValue(3532))
+
+    Dim PortName As String
+    Dim StatusText As String
+    ''' <summary>
+    ''' Any nonzero stored value turns auto play on.
+    ''' </summary>
+    Dim AutoPlay As Boolean = RegisterReader.GetValue(3536) <> 0
+    ''' <summary>
+    ''' Taken as stored, with no range check against the playlist.
+    ''' </summary>
+    Dim PlayIndex As Integer = RegisterReader.GetValue(3540)
+    Dim LastMessage As String
+    Public DisplayMode As Byte = CByte(RegisterReader.GetValue(3544))
+    Dim ProtocolType As Byte = CByte(RegisterReader.GetValue(3548))
+
+    Dim SensorOrigin As Point
+    Dim ObjectOrigin As Point
+
+    Dim PlayBitmap As Bitmap
+    Dim StopBitmap As Bitmap
+
+    Dim Components As System.ComponentModel.IContainer
+    Friend WithEvents SensorTimer As System.Windows.Forms.Timer
+    Friend WithEvents ScanTimer As System.Windows.Forms.Timer
+    Friend WithEvents ComPort As SerialPort
+    Friend WithEvents FindComButton As Button
+    Friend WithEvents PortStatusIcon As PictureBox
+    Friend WithEvents CloseComButton As Button
+    Friend WithEvents OpenComButton As Button
+    Friend WithEvents ComPortList As ComboBox
+    Friend WithEvents SensorChart As DataVisualization.Charting.Chart
+    Friend WithEvents SensorCheckBox As CheckBox
+    Friend WithEvents ObjectCheckBox As CheckBox
+    Friend WithEvents ObjectLabel As Label
+    Friend WithEvents OptionsGroup As GroupBox
+    Friend WithEvents SensorLabel As Label
+    Friend WithEvents ModuleGroup As GroupBox
+    Friend WithEvents SensorListCheckBox As CheckBox
+    Friend WithEvents ModuleListLabel As Label
+    Friend WithEvents StatusLabel As Label
+    Friend WithEvents ExpansionCheckBox As CheckBox
+    Friend WithEvents PlayRadioButton As RadioButton
+    Friend WithEvents StopRadioButton As RadioButton
+    Friend WithEvents PlayIndicator As PictureBox
+    Friend WithEvents TimeLabel As Label
+    Friend WithEvents FileSaveCheckBox As CheckBox
+    Friend WithEvents Ct485RadioButton As RadioButton
+    Friend WithEvents Dtpml485RadioButton As RadioButton
+    Friend WithEvents LaserButton As Button
+    Friend WithEvents FirstPictureBox As PictureBox
+    Friend WithEvents ValueLabel As Label
+    Friend WithEvents UnitLabel As Label
+    Friend WithEvents SecondPictureBox As PictureBox
+    Friend WithEvents ConnectionLabel As Label
+    Friend WithEvents TopBar As Panel
+    Friend WithEvents DistanceLabel As Label
+    Friend WithEvents ExitIcon As PictureBox
+    Friend WithEvents GraphIcon As PictureBox
+    Friend WithEvents ReadingLabel As Label
+    Friend WithEvents ThirdPictureBox As PictureBox
+    Friend WithEvents FiveSecondTimer As System.Windows.Forms.Timer
+    Friend WithEvents MainPanel As Panel
+    Friend WithEvents TitleLabel As Label
+    Friend WithEvents ModeLabel As Label
+    Friend WithEvents FifthPictureBox As PictureBox
+    Friend WithEvents HeadingLabel As Label
+    Friend WithEvents SecondChart As DataVisualization.Charting.Chart
+    Friend WithEvents FrequencyLabel As Label
+    Friend WithEvents CountLabel As Label
+
+    ''' <summary>
+    ''' New Bitmap(Image) makes separate bitmaps, so these stay valid however the source images are
+    ''' handled afterwards.
+    ''' </summary>
+    Public Sub New()
+        CursorHelper.Reset(SensorOrigin)
+        CursorHelper.Reset(ObjectOrigin)
+        PlayBitmap = New Bitmap(CType(PlayIconSource.GetImage(), Image))
+        StopBitmap = New Bitmap(CType(StopIconSource.GetImage(), Image))
+        InitializeComponent()
+    End Sub
+End Class
