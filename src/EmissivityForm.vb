@@ -142,13 +142,13 @@ Public Class EmissivityForm
                 MainForm.SerialPort1.Read(MainForm.FrameBuffer, 0, MainForm.FrameLength)
 
                 ' The checksum covers every byte except the last two.
-                MainForm.Config.CalcChecksum = CUShort(MainForm.Config.ComputeChecksum(MainForm.FrameBuffer, CUShort(MainForm.FrameLength - 2)))
+                MainForm.Config.CalculatedCrc = CUShort(MainForm.Config.ComputeCrc(MainForm.FrameBuffer, CUShort(MainForm.FrameLength - 2)))
                 ' The received checksum is big-endian: bytes &H01, &H2C give &H012C = 300.
-                MainForm.Config.RecvChecksum = MainForm.FrameBuffer(MainForm.FrameLength - 2)
-                MainForm.Config.RecvChecksum <<= 8
-                MainForm.Config.RecvChecksum = MainForm.Config.RecvChecksum Or MainForm.FrameBuffer(MainForm.FrameLength - 1)
+                MainForm.Config.ReceivedCrc = MainForm.FrameBuffer(MainForm.FrameLength - 2)
+                MainForm.Config.ReceivedCrc <<= 8
+                MainForm.Config.ReceivedCrc = MainForm.Config.ReceivedCrc Or MainForm.FrameBuffer(MainForm.FrameLength - 1)
 
-                If MainForm.Config.CalcChecksum = MainForm.Config.RecvChecksum Then
+                If MainForm.Config.CalculatedCrc = MainForm.Config.ReceivedCrc Then
                     ' CMD_Type, set by the button that sent the request, decides how byte 3 of the
                     ' reply is read.
                     Select Case CMD_Type

@@ -35,8 +35,8 @@ Partial Public NotInheritable Class MainForm
                         Me.PositionY = Me.FrameBuffer(IntConstants.GetInt32(332))
                         Me.FirstWord <<= IntConstants.GetInt32(336)
                         Me.GainFactor = CSng((Me.FirstWord Or Me.PositionY) / IntConstants.GetDouble(340))
-                        Me.Text02.Text = Format(Me.OffsetValue, ResourceStrings.GetString(189)).ToString()
-                        Me.Text03.Text = Format(Me.GainFactor, ResourceStrings.GetString(189)).ToString()
+                        Me.LB_OBJECT.Text = Format(Me.OffsetValue, ResourceStrings.GetString(189)).ToString()
+                        Me.LB_SENSOR.Text = Format(Me.GainFactor, ResourceStrings.GetString(189)).ToString()
                         If Me.AutoPlay Then
                             Me.LastMessage = Format(Me.PlayIndex, ResourceStrings.GetString(202)) & Format(Me.Comms.StartDate, ResourceStrings.GetString(219))
                             Me.LastMessage &= ResourceStrings.GetString(276) & Format(Me.GainFactor, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(287) & Format(Me.OffsetValue, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(300)
@@ -91,11 +91,11 @@ Partial Public NotInheritable Class MainForm
         End Try
         Try
             For Each port As String In SerialPort.GetPortNames()
-                Me.ComboBox6.Items.Add(port)
+                Me.ComboBox_COMLIST.Items.Add(port)
             Next
             ' Throws if the index is beyond the listed ports, including when there are none. The
             ' handler below reports that.
-            Me.ComboBox6.SelectedIndex = IntConstants.GetInt32(416)
+            Me.ComboBox_COMLIST.SelectedIndex = IntConstants.GetInt32(416)
         Catch ex2 As Exception
             MessageBox.Show(ResourceStrings.GetString(343))
         End Try
@@ -118,8 +118,8 @@ Partial Public NotInheritable Class MainForm
         Catch ex As Exception
         End Try
         Try
-            My.Forms.Form2.Close()
-            My.Forms.Form3.Close()
+            My.Forms.EmissivityForm.Close()
+            My.Forms.ProductListForm.Close()
         Catch ex2 As Exception
         End Try
     End Sub
@@ -129,16 +129,16 @@ Partial Public NotInheritable Class MainForm
         ' setting.
         If Me.SerialPort1.IsOpen Then
             Me.SerialPort1.Close()
-            Me.Text01.Text = CStr(My.Settings.Item(ResourceStrings.GetString(128)))
+            Me.LB_CONNECTION.Text = CStr(My.Settings.Item(ResourceStrings.GetString(128)))
         End If
-        Me.ComboBox6.Items.Clear()
+        Me.ComboBox_COMLIST.Items.Clear()
         For Each port As String In SerialPort.GetPortNames()
-            Me.ComboBox6.Items.Add(port)
+            Me.ComboBox_COMLIST.Items.Add(port)
         Next
-        If Me.ComboBox6.Items.Count > IntConstants.GetInt32(460) Then
-            Me.ComboBox6.SelectedIndex = IntConstants.GetInt32(464)
+        If Me.ComboBox_COMLIST.Items.Count > IntConstants.GetInt32(460) Then
+            Me.ComboBox_COMLIST.SelectedIndex = IntConstants.GetInt32(464)
             MessageBox.Show(ResourceStrings.GetString(438), ResourceStrings.GetString(497))
-        ElseIf Me.ComboBox6.Items.Count = 0 Then
+        ElseIf Me.ComboBox_COMLIST.Items.Count = 0 Then
             MessageBox.Show(ResourceStrings.GetString(520))
         End If
     End Sub

@@ -16,7 +16,7 @@ Partial Public NotInheritable Class MainForm
                 Dim result As DialogResult = InstanceHolder146.Run(ResourceStrings.GetString(569))
             End If
 
-            ' Only this branch updates control states on this form and on CursorForm. Otherwise a
+            ' Only this branch updates control states on this form and on EmissivityForm. Otherwise a
             ' message is shown and no control changes.
             If Holder062.Invoke(InstanceHolder050.Invoke(StaticHolder027.Invoke(Me))) > RegisterReader.GetValue(468) Then
                 InstanceHolder125.Invoke(InstanceHolder019.Invoke(Me), ValueFormatter.Invoke(StaticHolder089.Invoke(StaticHolder027.Invoke(Me))))
@@ -32,9 +32,9 @@ Partial Public NotInheritable Class MainForm
                 StaticHolder053.Invoke(ListOwner.Invoke(Me), ResourceStrings.GetString(610))
                 Holder001.Invoke(OptionFour.Invoke(Me), RegisterReader.GetValue(484) <> 0)
                 Holder001.Invoke(StaticHolder018.Invoke(Me), RegisterReader.GetValue(488) <> 0)
-                Holder001.Invoke(Holder081.Invoke(My.Forms.CursorForm), RegisterReader.GetValue(492) <> 0)
-                Holder001.Invoke(OptionSeven.Invoke(My.Forms.CursorForm), RegisterReader.GetValue(496) <> 0)
-                Holder001.Invoke(OptionEight.Invoke(My.Forms.CursorForm), RegisterReader.GetValue(500) <> 0)
+                Holder001.Invoke(Holder081.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(492) <> 0)
+                Holder001.Invoke(OptionSeven.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(496) <> 0)
+                Holder001.Invoke(OptionEight.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(500) <> 0)
             Else
                 Dim result As DialogResult = InstanceHolder146.Run(ResourceStrings.GetString(623))
             End If
@@ -65,9 +65,9 @@ Partial Public NotInheritable Class MainForm
             StaticHolder053.Invoke(ListOwner.Invoke(Me), ResourceStrings.GetString(771))
             Holder001.Invoke(OptionFour.Invoke(Me), RegisterReader.GetValue(528) <> 0)
             Holder001.Invoke(StaticHolder018.Invoke(Me), RegisterReader.GetValue(532) <> 0)
-            Holder001.Invoke(Holder081.Invoke(My.Forms.CursorForm), RegisterReader.GetValue(536) <> 0)
-            Holder001.Invoke(OptionSeven.Invoke(My.Forms.CursorForm), RegisterReader.GetValue(540) <> 0)
-            Holder001.Invoke(OptionEight.Invoke(My.Forms.CursorForm), RegisterReader.GetValue(544) <> 0)
+            Holder001.Invoke(Holder081.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(536) <> 0)
+            Holder001.Invoke(OptionSeven.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(540) <> 0)
+            Holder001.Invoke(OptionEight.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(544) <> 0)
             Exit Sub
         End If
 
@@ -102,9 +102,9 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub HandleRefreshClick(ByVal a As Object, ByVal b As EventArgs)
         If InstanceHolder083.Invoke(StaticHolder128.Invoke(Me)) Then
-            FormCloser.Invoke(My.Forms.DetailForm)
+            FormCloser.Invoke(My.Forms.ProductListForm)
         Else
-            FormOpener.Invoke(My.Forms.DetailForm)
+            FormOpener.Invoke(My.Forms.ProductListForm)
         End If
     End Sub
 
@@ -120,12 +120,12 @@ Partial Public NotInheritable Class MainForm
             InstanceHolder141.Run(ObjectOrigin, PointXGetter.Run(location) + RegisterReader.GetValue(592))
             location = Holder025.Run(Me)
             PointYSetter.Run(ObjectOrigin, PointYGetter.Run(location))
-            InstanceHolder144.Invoke(My.Forms.CursorForm, ObjectOrigin)
+            InstanceHolder144.Invoke(My.Forms.EmissivityForm, ObjectOrigin)
             ' The cursor is moved to the same point the helper window was given.
             CursorHelper.Apply(ObjectOrigin)
-            FormCloser.Invoke(My.Forms.CursorForm)
+            FormCloser.Invoke(My.Forms.EmissivityForm)
         Else
-            FormOpener.Invoke(My.Forms.CursorForm)
+            FormOpener.Invoke(My.Forms.EmissivityForm)
         End If
     End Sub
 

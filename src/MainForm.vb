@@ -14,7 +14,7 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Public Shared Shadows ActiveForm As MainForm
     Public Config As AppConfig = New AppConfig()
-    Dim Comms As SerialLink = New SerialLink()
+    Dim Comms As ChartSeriesBuilder = New ChartSeriesBuilder()
     Dim PollTimer As System.Threading.Timer
     ''' <summary>
     ''' System.Threading.Timer runs this callback on a thread-pool thread, so HandleMessage must

@@ -11,8 +11,8 @@ Public NotInheritable Class ProductListForm
     ''' Closing this list unchecks the main window's show-list option so both stay in step.
     ''' </summary>
     Private Sub ProductListForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If MainForm.ActiveForm.CheckBox_ShowList.Checked Then
-            MainForm.ActiveForm.CheckBox_ShowList.CheckState = CheckState.Unchecked
+        If MainForm.ActiveForm.CheckBox_SensorList.Checked Then
+            MainForm.ActiveForm.CheckBox_SensorList.CheckState = CheckState.Unchecked
         End If
     End Sub
 End Class

@@ -2,8 +2,8 @@ Option Strict On
 Option Explicit On
 
 
-
-Partial Friend Class StartupApplication
+Namespace My
+Partial Friend Class MyApplication
     Inherits Global.Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
     
     <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
@@ -20,3 +20,4 @@ Partial Friend Class StartupApplication
         Me.MainForm = Global.App.MainForm
     End Sub
 End Class
+End Namespace

@@ -19,7 +19,7 @@ Partial Friend NotInheritable Class MySettings
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
     Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
         If My.Application.SaveMySettingsOnExit Then
-            Global.App.SettingsAccessor.Settings.Save()
+            Global.App.My.SettingsAccessor.Settings.Save()
         End If
     End Sub
 #End If
@@ -41,8 +41,21 @@ Partial Friend NotInheritable Class MySettings
             Return defaultInstance
         End Get
     End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("Connected")> _
+    Public ReadOnly Property PortOpened() As String
+        Get
+            Return CType(Me("PortOpened"), String)
+        End Get
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("Disconnected")> _
+    Public ReadOnly Property PortClosed() As String
+        Get
+            Return CType(Me("PortClosed"), String)
+        End Get
+    End Property
 End Class
-End Namespace
 
 
 <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
@@ -56,3 +69,4 @@ Friend Module SettingsAccessor
         End Get
     End Property
 End Module
+End Namespace
