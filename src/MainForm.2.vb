@@ -142,4 +142,24 @@ Partial Public NotInheritable Class MainForm
             MessageBox.Show(ResourceStrings.GetString(520))
         End If
     End Sub
+
+    ''' <summary>
+    ''' PLAY starts the poll: every tick reads the last reply and sends the next request. STOP ends it
+    ''' and drops a reply still waiting, so that a ROM command's reply is read alone.
+    ''' </summary>
+    Private Sub RadioButton_PLAY_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton_PLAY.CheckedChanged
+        If Me.RadioButton_PLAY.Checked Then
+            Me.SensorOffset = 1
+            Me.ExpansionCount = Me.DisplayMode
+            Me.PollTimer.Change(0, Me.SampleInterval)
+            Me.PictureBox7.Image = Me.PlayBitmap
+        Else
+            Me.SensorOffset = 0
+            Me.PollTimer.Change(Threading.Timeout.Infinite, Threading.Timeout.Infinite)
+            If Me.SerialPort1.IsOpen Then
+                Me.SerialPort1.DiscardInBuffer()
+            End If
+            Me.PictureBox7.Image = Me.StopBitmap
+        End If
+    End Sub
 End Class
