@@ -72,7 +72,7 @@ Public Class EmissivityForm
                     If (Val(TextBox_Modify_E_Value.Text) >= 0) = True And (Val(TextBox_Modify_E_Value.Text) <= 1) = True Then
 
                         CMD_Type = IRTM3400HT_Set_Emiisivity
-                        MainForm.Config.SendPacket(MainForm.FileSaveMode, MainForm.Config.WriteCommand, &H22, TextBox_Modify_E_Value.Text)
+                        MainForm.Config.SendPacket(MainForm.FileSaveMode, MainForm.Config.WriteCommand, &H22, Val(TextBox_Modify_E_Value.Text) * 100)
                         MainForm.ExpansionCount = MainForm.BaudIndex
 
                         Timer_100ms.Interval = 100
@@ -164,7 +164,7 @@ Public Class EmissivityForm
                             LB_EMISSIVITY.Text = CStr(MainForm.FrameBuffer(3) / 100.0!)
 
                         Case IRTM3400HT_Set_Emiisivity
-                            If Val(TextBox_Modify_E_Value.Text) = MainForm.FrameBuffer(3) Then
+                            If Val(TextBox_Modify_E_Value.Text) = MainForm.FrameBuffer(3) / 100 Then
                                 MessageBox.Show("ROM Updated.")
                             Else
                                 MessageBox.Show("ROM Not Updated.")
