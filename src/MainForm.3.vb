@@ -98,7 +98,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Toggles DetailForm: it is closed when the condition holds, otherwise opened.
+    ''' Toggles ProductListForm: it is shown while the box is checked, otherwise hidden.
     ''' </summary>
     Private Sub HandleRefreshClick(ByVal a As Object, ByVal b As EventArgs)
         If InstanceHolder083.Invoke(StaticHolder128.Invoke(Me)) Then
@@ -109,8 +109,8 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     ''' <summary>
-    ''' The helper window is placed next to this form, offset on X only, before it is closed.
-    ''' Otherwise it is opened.
+    ''' The helper window is placed next to this form, offset on X only, before it is shown.
+    ''' Otherwise it is hidden.
     ''' </summary>
     Private Sub HandleDragMove(ByVal a As Object, ByVal b As EventArgs)
         If InstanceHolder083.Invoke(StaticHolder006.Invoke(Me)) Then

@@ -44,6 +44,13 @@ Public Module Helpers
         WaitFor(Function() False, seconds)
     End Sub
 
+    ''' <summary>
+    ''' Raises a control's event as the user's key or mouse does, through its protected On... method.
+    ''' </summary>
+    Public Sub Raise(control As Control, method As String, arguments As EventArgs)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {arguments})
+    End Sub
+
     Private Sub CloseMessages() Handles MessageCloser.Tick
         For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
             Messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))

@@ -75,7 +75,7 @@ Public Class RomUpdateTests
         Dim typed As Func(Of Char, Boolean) =
             Function(key)
                 Dim press As New KeyPressEventArgs(key)
-                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rom.TextBox_ID, {press})
+                Raise(rom.TextBox_ID, "OnKeyPress", press)
                 Return Not press.Handled
             End Function
         Assert.That({typed("a"c), typed("7"c), typed(ChrW(8))}, [Is].EqualTo({False, True, True}))
