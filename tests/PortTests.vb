@@ -60,6 +60,25 @@ Public Class PortTests
     End Sub
 
     <Test>
+    Public Sub ThePollChartKeepsTheLastSixtySeconds()
+        Dim chart As DataVisualization.Charting.Chart = OpenMainForm().Chart1
+        Dim builder As New ChartSeriesBuilder()
+        builder.UpdateSeries()
+        Dim start As Date = builder.StartDate
+        For second As Integer = 1 To 90
+            Dim objectValue As Single = 200 - second, sensorValue As Single = -second
+            builder.StartDate = start.AddSeconds(second)
+            builder.AddSample(objectValue, sensorValue)
+        Next
+        Dim points As DataVisualization.Charting.DataPointCollection = chart.Series(0).Points
+        Assert.That(points.First().XValue, [Is].EqualTo(start.AddSeconds(30).ToOADate()).Within(0.000001))
+        Assert.That(chart.Series(1).Points.Count, [Is].EqualTo(points.Count))
+        Assert.That(chart.ChartAreas(0).AxisX.Minimum, [Is].EqualTo(points.First().XValue))
+        Assert.That(chart.ChartAreas(0).AxisX.Maximum, [Is].EqualTo(start.AddSeconds(90).ToOADate()))
+        Assert.That(chart.ChartAreas(0).AxisY.Maximum, [Is].EqualTo(200 - 30 + 10))
+    End Sub
+
+    <Test>
     Public Sub TheFileBoxLogsOneLinePerGoodReply()
         Sensor = StartSensor("25.5 -3.2")
         Dim form As MainForm = OpenMainForm()
