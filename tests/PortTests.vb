@@ -39,6 +39,14 @@ Public Class PortTests
         Assert.That({form.Bt_COM_CLOSE.Enabled, form.RadioButton_PLAY.Enabled, form.RadioButton_STOP.Enabled,
                      rom.BT_READ_EMISSIVITY.Enabled, rom.BT_SET_EMISSIVITY.Enabled, rom.BT_CHANGE_ID.Enabled}, Has.All.False)
         Assert.That({form.LB_CONNECTION.Text, form.Label17.Text}, [Is].EqualTo({"Disconnected", "CLOSE"}))
+
+        ' What the exit does: the next start reads the settings saved there.
+        My.Settings.Save()
+        My.Settings.Reload()
+        form.Bt_COM_OPEN.PerformClick()
+        Assert.That(form.LB_CONNECTION.Text, [Is].EqualTo("Connected"))
+        form.Bt_COM_CLOSE.PerformClick()
+        Assert.That(form.LB_CONNECTION.Text, [Is].EqualTo("Disconnected"))
     End Sub
 
     <Test>

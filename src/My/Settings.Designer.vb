@@ -42,14 +42,14 @@ Partial Friend NotInheritable Class MySettings
         End Get
     End Property
 
-    <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("Connected")> _
+    <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("Connected")> _
     Public ReadOnly Property PortOpened() As String
         Get
             Return CType(Me("PortOpened"), String)
         End Get
     End Property
 
-    <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("Disconnected")> _
+    <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("Disconnected")> _
     Public ReadOnly Property PortClosed() As String
         Get
             Return CType(Me("PortClosed"), String)
