@@ -249,7 +249,7 @@ Partial Class EmissivityForm
         Me.LB_EMISSIVITY.ForeColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.LB_EMISSIVITY.Location = New System.Drawing.Point(90, 19)
         Me.LB_EMISSIVITY.Name = "LB_EMISSIVITY"
-        Me.LB_EMISSIVITY.Size = New System.Drawing.Size(75, 24)
+        Me.LB_EMISSIVITY.Size = New System.Drawing.Size(75, 27)
         Me.LB_EMISSIVITY.TabIndex = 2
         Me.LB_EMISSIVITY.Text = "-----"
         Me.LB_EMISSIVITY.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
