@@ -1,6 +1,7 @@
 ' Stand-in for the framework's chart control (System.Windows.Forms.DataVisualization.Charting), whose
 ' Mono build is unfinished. It has only the members the program calls: it keeps the points and draws
-' each series wider than 0 as a line scaled to the axes, with the X axis's ends in its label format.
+' each series wider than 0 as a line scaled to the axes inside the plot's frame, with the X axis's ends
+' in its label format, and draws itself again when a series' width changes.
 Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Enum ChartValueType
@@ -24,7 +25,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Inherits Control
 
         Public ReadOnly Property ChartAreas As New ChartAreaCollection()
-        Public ReadOnly Property Series As New SeriesCollection()
+        Public ReadOnly Property Series As New SeriesCollection(Me)
 
         Public Sub New()
             BackColor = Color.White
@@ -59,6 +60,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Dim yMax As Double = If(Double.IsNaN(area.AxisY.Maximum), points.Max(Function(p) p.YValues(0)), area.AxisY.Maximum)
             If xMax <= xMin OrElse yMax <= yMin Then Return
             Dim colors As Color() = {Color.RoyalBlue, Color.OrangeRed}
+            e.Graphics.SetClip(plot)
             For Each s As Series In drawn
                 Dim line As PointF() = s.Points.Select(Function(p) New PointF(
                     CSng(plot.Left + (p.XValue - xMin) / (xMax - xMin) * plot.Width),
@@ -104,7 +106,21 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class Series
         Public Property Name As String
         Public Property ChartType As SeriesChartType
-        Public Property BorderWidth As Integer = 1
+        Friend Chart As Chart
+        Private Width As Integer = 1
+
+        ''' <summary>
+        ''' The line's width; a change draws the chart again, as the framework's series does.
+        ''' </summary>
+        Public Property BorderWidth As Integer
+            Get
+                Return Width
+            End Get
+            Set(value As Integer)
+                Width = value
+                Chart?.Invalidate()
+            End Set
+        End Property
         Public Property XValueType As ChartValueType
         Public Property ToolTip As String = ""
         Public ReadOnly Property Points As New DataPointCollection()
@@ -130,5 +146,16 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class SeriesCollection
         Inherits Collection(Of Series)
+
+        Private ReadOnly Chart As Chart
+
+        Friend Sub New(chart As Chart)
+            Me.Chart = chart
+        End Sub
+
+        Protected Overrides Sub InsertItem(index As Integer, item As Series)
+            item.Chart = Chart
+            MyBase.InsertItem(index, item)
+        End Sub
     End Class
 End Namespace
