@@ -97,7 +97,9 @@ Public Class EmissivityForm
         If Not Timer_100ms.Enabled Then
             If MainForm.SerialPort1.IsOpen Then
 
-                If Not String.IsNullOrEmpty(TextBox_ID.Text) Then
+                If Val(TextBox_ID.Text) > 255 Then
+                    MessageBox.Show("Range 0 ~ 255 !!")
+                ElseIf Not String.IsNullOrEmpty(TextBox_ID.Text) Then
                     MainForm.FileSaveMode = CByte(TextBox_ID.Text)
 
                     CMD_Type = IRTM340_Change_ID
@@ -182,8 +184,8 @@ Public Class EmissivityForm
     End Sub
 
     Private Sub TextBox_ID_TextChanged(sender As Object, e As EventArgs) Handles TextBox_ID.TextChanged
-        ' An empty box falls back to ID 1, so FileSaveMode always holds a value.
-        If String.IsNullOrEmpty(TextBox_ID.Text) Then
+        ' An empty box, or an ID above 255, falls back to ID 1, so FileSaveMode always holds a value.
+        If String.IsNullOrEmpty(TextBox_ID.Text) OrElse Val(TextBox_ID.Text) > 255 Then
             MainForm.FileSaveMode = 1
         Else
             MainForm.FileSaveMode = CByte(TextBox_ID.Text)

@@ -71,6 +71,8 @@ Public Class RomUpdateTests
         Assert.That(Reply(rom.BT_SET_EMISSIVITY), [Is].EqualTo("Range 0.00 ~ 1.00 !!"))
         rom.TextBox_ID.Text = ""
         Assert.That(Reply(rom.BT_CHANGE_ID), [Is].EqualTo("Enter a device ID!"))
+        rom.TextBox_ID.Text = "300"
+        Assert.That(Reply(rom.BT_CHANGE_ID), [Is].EqualTo("Range 0 ~ 255 !!"))
 
         Dim typed As Func(Of Char, Boolean) =
             Function(key)
