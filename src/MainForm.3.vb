@@ -11,35 +11,35 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub HandleExportClick(ByVal a As Object, ByVal b As EventArgs)
         Try
-            If ValidityChecker.Invoke(InstanceHolder019.Invoke(Me)) Then
-                InstanceHolder143.Invoke(InstanceHolder019.Invoke(Me))
-                Dim result As DialogResult = InstanceHolder146.Run(ResourceStrings.GetString(569))
+            If SerialPort1.IsOpen Then
+                SerialPort1.Close()
+                MessageBox.Show(ResourceStrings.GetString(569))
             End If
 
             ' Only this branch updates control states on this form and on EmissivityForm. Otherwise a
             ' message is shown and no control changes.
-            If Holder062.Invoke(InstanceHolder050.Invoke(StaticHolder027.Invoke(Me))) > RegisterReader.GetValue(468) Then
-                InstanceHolder125.Invoke(InstanceHolder019.Invoke(Me), ValueFormatter.Invoke(StaticHolder089.Invoke(StaticHolder027.Invoke(Me))))
-                InstanceHolder008.Invoke(InstanceHolder019.Invoke(Me))
-                InstanceHolder122.Invoke(InstanceHolder019.Invoke(Me))
-                StaticHolder109.Invoke(InstanceHolder019.Invoke(Me))
+            If ComboBox_COMLIST.Items.Count > RegisterReader.GetValue(468) Then
+                SerialPort1.PortName = CStr(ComboBox_COMLIST.SelectedItem)
+                SerialPort1.Open()
+                SerialPort1.DiscardInBuffer()
+                SerialPort1.DiscardOutBuffer()
 
-                Holder001.Invoke(StaticHolder030.Invoke(Me), RegisterReader.GetValue(472) <> 0)
-                Holder001.Invoke(Holder021.Invoke(Me), RegisterReader.GetValue(476) <> 0)
-                Holder001.Invoke(OptionThree.Invoke(Me), RegisterReader.GetValue(480) <> 0)
+                Bt_COM_OPEN.Enabled = RegisterReader.GetValue(472) <> 0
+                Bt_COM_CLOSE.Enabled = RegisterReader.GetValue(476) <> 0
+                Bt_Find_COM.Enabled = RegisterReader.GetValue(480) <> 0
 
-                Holder139.Invoke(Holder020.Invoke(Me), StringJoiner.Join(StringFormatter.Invoke(EnvironmentInfo.Run(), ResourceStrings.GetString(111))))
-                StaticHolder053.Invoke(ListOwner.Invoke(Me), ResourceStrings.GetString(610))
-                Holder001.Invoke(OptionFour.Invoke(Me), RegisterReader.GetValue(484) <> 0)
-                Holder001.Invoke(StaticHolder018.Invoke(Me), RegisterReader.GetValue(488) <> 0)
-                Holder001.Invoke(Holder081.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(492) <> 0)
-                Holder001.Invoke(OptionSeven.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(496) <> 0)
-                Holder001.Invoke(OptionEight.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(500) <> 0)
+                LB_CONNECTION.Text = CStr(My.Settings.Item(ResourceStrings.GetString(111)))
+                Label17.Text = ResourceStrings.GetString(610)
+                RadioButton_PLAY.Enabled = RegisterReader.GetValue(484) <> 0
+                RadioButton_STOP.Enabled = RegisterReader.GetValue(488) <> 0
+                My.Forms.EmissivityForm.BT_READ_EMISSIVITY.Enabled = RegisterReader.GetValue(492) <> 0
+                My.Forms.EmissivityForm.BT_SET_EMISSIVITY.Enabled = RegisterReader.GetValue(496) <> 0
+                My.Forms.EmissivityForm.BT_CHANGE_ID.Enabled = RegisterReader.GetValue(500) <> 0
             Else
-                Dim result As DialogResult = InstanceHolder146.Run(ResourceStrings.GetString(623))
+                MessageBox.Show(ResourceStrings.GetString(623))
             End If
         Catch ex As Exception
-            Dim result As DialogResult = InstanceHolder146.Run(ResourceStrings.GetString(670))
+            MessageBox.Show(ResourceStrings.GetString(670))
         End Try
     End Sub
 
@@ -50,28 +50,28 @@ Partial Public NotInheritable Class MainForm
     Private Sub HandleModeChanged(ByVal a As Object, ByVal b As EventArgs)
         If SensorOffset = RegisterReader.GetValue(504) Then
             SensorOffset = CByte(RegisterReader.GetValue(508))
-            Holder141.Invoke(StaticHolder018.Invoke(Me), RegisterReader.GetValue(512) <> 0)
+            RadioButton_STOP.Checked = RegisterReader.GetValue(512) <> 0
         End If
         ' This runs before the validity check on both paths, including the early exit.
-        InstanceHolder143.Invoke(InstanceHolder019.Invoke(Me))
+        SerialPort1.Close()
         ' A failed check disables or enables the option controls and exits. The message below is
         ' shown only when the check passes.
-        If Not ValidityChecker.Invoke(InstanceHolder019.Invoke(Me)) Then
-            Holder001.Invoke(StaticHolder030.Invoke(Me), RegisterReader.GetValue(516) <> 0)
-            Holder001.Invoke(Holder021.Invoke(Me), RegisterReader.GetValue(520) <> 0)
-            Holder001.Invoke(OptionThree.Invoke(Me), RegisterReader.GetValue(524) <> 0)
+        If Not SerialPort1.IsOpen Then
+            Bt_COM_OPEN.Enabled = RegisterReader.GetValue(516) <> 0
+            Bt_COM_CLOSE.Enabled = RegisterReader.GetValue(520) <> 0
+            Bt_Find_COM.Enabled = RegisterReader.GetValue(524) <> 0
 
-            Holder139.Invoke(Holder020.Invoke(Me), StringJoiner.Join(StringFormatter.Invoke(EnvironmentInfo.Run(), ResourceStrings.GetString(128))))
-            StaticHolder053.Invoke(ListOwner.Invoke(Me), ResourceStrings.GetString(771))
-            Holder001.Invoke(OptionFour.Invoke(Me), RegisterReader.GetValue(528) <> 0)
-            Holder001.Invoke(StaticHolder018.Invoke(Me), RegisterReader.GetValue(532) <> 0)
-            Holder001.Invoke(Holder081.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(536) <> 0)
-            Holder001.Invoke(OptionSeven.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(540) <> 0)
-            Holder001.Invoke(OptionEight.Invoke(My.Forms.EmissivityForm), RegisterReader.GetValue(544) <> 0)
+            LB_CONNECTION.Text = CStr(My.Settings.Item(ResourceStrings.GetString(128)))
+            Label17.Text = ResourceStrings.GetString(771)
+            RadioButton_PLAY.Enabled = RegisterReader.GetValue(528) <> 0
+            RadioButton_STOP.Enabled = RegisterReader.GetValue(532) <> 0
+            My.Forms.EmissivityForm.BT_READ_EMISSIVITY.Enabled = RegisterReader.GetValue(536) <> 0
+            My.Forms.EmissivityForm.BT_SET_EMISSIVITY.Enabled = RegisterReader.GetValue(540) <> 0
+            My.Forms.EmissivityForm.BT_CHANGE_ID.Enabled = RegisterReader.GetValue(544) <> 0
             Exit Sub
         End If
 
-        Dim result As DialogResult = InstanceHolder146.Run(ResourceStrings.GetString(784))
+        MessageBox.Show(ResourceStrings.GetString(784))
     End Sub
 
     ''' <summary>
@@ -79,17 +79,17 @@ Partial Public NotInheritable Class MainForm
     ''' changes PlayIndex instead.
     ''' </summary>
     Private Sub HandleLoadState(ByVal a As Object, ByVal b As EventArgs)
-        If CInt(Holder012.Invoke(StaticHolder083.Invoke(Me))) = RegisterReader.GetValue(548) Then
-            Dim parts As String() = LineFactory.Create(RegisterReader.GetValue(552))
-            ' Each index comes from a register and must lie inside the array from
-            ' LineFactory.Create, or an IndexOutOfRangeException is raised.
+        If CheckBox_FILE_SAVE.CheckState = RegisterReader.GetValue(548) Then
+            Dim parts As String() = New String(RegisterReader.GetValue(552) - 1) {}
+            ' Each index comes from a register and must lie inside the array above, or an
+            ' IndexOutOfRangeException is raised.
             parts(RegisterReader.GetValue(556)) = PortName
-            parts(RegisterReader.GetValue(560)) = InstanceHolder045.Run(InstanceHolder137.Run(), ResourceStrings.GetString(835))
-            parts(RegisterReader.GetValue(564)) = InstanceHolder045.Run(DateFormatter.Run(InstanceHolder137.Run()), ResourceStrings.GetString(858))
-            parts(RegisterReader.GetValue(568)) = InstanceHolder045.Run(StaticHolder118.Run(InstanceHolder137.Run()), ResourceStrings.GetString(865))
-            parts(RegisterReader.GetValue(572)) = InstanceHolder045.Run(StaticHolder052.Run(InstanceHolder137.Run()), ResourceStrings.GetString(872))
+            parts(RegisterReader.GetValue(560)) = Format(Date.Now, ResourceStrings.GetString(835))
+            parts(RegisterReader.GetValue(564)) = Format(Date.Now.Hour, ResourceStrings.GetString(858))
+            parts(RegisterReader.GetValue(568)) = Format(Date.Now.Minute, ResourceStrings.GetString(865))
+            parts(RegisterReader.GetValue(572)) = Format(Date.Now.Second, ResourceStrings.GetString(872))
             parts(RegisterReader.GetValue(576)) = ResourceStrings.GetString(879)
-            StatusText = Holder053.Run(parts)
+            StatusText = String.Concat(parts)
             AutoPlay = RegisterReader.GetValue(580) <> 0
         Else
             PlayIndex = RegisterReader.GetValue(584)
@@ -101,10 +101,10 @@ Partial Public NotInheritable Class MainForm
     ''' Toggles ProductListForm: it is shown while the box is checked, otherwise hidden.
     ''' </summary>
     Private Sub HandleRefreshClick(ByVal a As Object, ByVal b As EventArgs)
-        If InstanceHolder083.Invoke(StaticHolder128.Invoke(Me)) Then
-            FormCloser.Invoke(My.Forms.ProductListForm)
+        If CheckBox_SensorList.Checked Then
+            My.Forms.ProductListForm.Show()
         Else
-            FormOpener.Invoke(My.Forms.ProductListForm)
+            My.Forms.ProductListForm.Hide()
         End If
     End Sub
 
@@ -113,19 +113,17 @@ Partial Public NotInheritable Class MainForm
     ''' Otherwise it is hidden.
     ''' </summary>
     Private Sub HandleDragMove(ByVal a As Object, ByVal b As EventArgs)
-        If InstanceHolder083.Invoke(StaticHolder006.Invoke(Me)) Then
-            Dim location As Point = Holder025.Run(Me)
+        If CheckBox_EXPANSION.Checked Then
             ' Only the X coordinate gets the register offset. Y below is copied from the form
             ' location unchanged.
-            InstanceHolder141.Run(ObjectOrigin, PointXGetter.Run(location) + RegisterReader.GetValue(592))
-            location = Holder025.Run(Me)
-            PointYSetter.Run(ObjectOrigin, PointYGetter.Run(location))
-            InstanceHolder144.Invoke(My.Forms.EmissivityForm, ObjectOrigin)
+            ObjectOrigin.X = Me.Location.X + RegisterReader.GetValue(592)
+            ObjectOrigin.Y = Me.Location.Y
+            My.Forms.EmissivityForm.Location = ObjectOrigin
             ' The cursor is moved to the same point the helper window was given.
-            CursorHelper.Apply(ObjectOrigin)
-            FormCloser.Invoke(My.Forms.EmissivityForm)
+            Cursor.Position = ObjectOrigin
+            My.Forms.EmissivityForm.Show()
         Else
-            FormOpener.Invoke(My.Forms.EmissivityForm)
+            My.Forms.EmissivityForm.Hide()
         End If
     End Sub
 
@@ -133,18 +131,18 @@ Partial Public NotInheritable Class MainForm
     ''' Both branches write to the same target and differ only in the register pair used.
     ''' </summary>
     Private Sub HandleCheckChanged(ByVal a As Object, ByVal b As EventArgs)
-        If InstanceHolder083.Invoke(StaticHolder145.Invoke(Me)) Then
-            Holder140.Invoke(StaticHolder132.Invoke(Holder067.Invoke(Holder113.Invoke(Me)), RegisterReader.GetValue(596)), RegisterReader.GetValue(600))
+        If CheckBox_OBJECT.Checked Then
+            Chart1.Series(RegisterReader.GetValue(596)).BorderWidth = RegisterReader.GetValue(600)
         Else
-            Holder140.Invoke(StaticHolder132.Invoke(Holder067.Invoke(Holder113.Invoke(Me)), RegisterReader.GetValue(604)), RegisterReader.GetValue(608))
+            Chart1.Series(RegisterReader.GetValue(604)).BorderWidth = RegisterReader.GetValue(608)
         End If
     End Sub
 
     Private Sub HandleValueChanged(ByVal a As Object, ByVal b As EventArgs)
-        If InstanceHolder083.Invoke(InstanceHolder063.Invoke(Me)) Then
-            Holder140.Invoke(StaticHolder132.Invoke(Holder067.Invoke(Holder113.Invoke(Me)), RegisterReader.GetValue(612)), RegisterReader.GetValue(616))
+        If CheckBox_Sensor.Checked Then
+            Chart1.Series(RegisterReader.GetValue(612)).BorderWidth = RegisterReader.GetValue(616)
         Else
-            Holder140.Invoke(StaticHolder132.Invoke(Holder067.Invoke(Holder113.Invoke(Me)), RegisterReader.GetValue(620)), RegisterReader.GetValue(624))
+            Chart1.Series(RegisterReader.GetValue(620)).BorderWidth = RegisterReader.GetValue(624)
         End If
     End Sub
 

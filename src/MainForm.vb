@@ -126,10 +126,10 @@ Partial Public NotInheritable Class MainForm
     ''' handled afterwards.
     ''' </summary>
     Public Sub New()
-        CursorHelper.Reset(SensorOrigin)
-        CursorHelper.Reset(ObjectOrigin)
-        PlayBitmap = New Bitmap(CType(PlayIconSource.GetImage(), Image))
-        StopBitmap = New Bitmap(CType(StopIconSource.GetImage(), Image))
+        SensorOrigin = New Point()
+        ObjectOrigin = New Point()
+        PlayBitmap = New Bitmap(Resources2.usb_blue)
+        StopBitmap = New Bitmap(Resources2.usb_red)
         InitializeComponent()
     End Sub
 End Class
