@@ -8,7 +8,7 @@ Partial Public NotInheritable Class MainForm
         If Me.InvokeRequired Then
             ' Timer callbacks arrive off the UI thread, and this method updates controls, so it
             ' re-enters itself on the UI thread and blocks until that call finishes.
-            Me.Invoke(New StateChangedHandler(AddressOf Me.ReadFrame), flag)
+            Me.Invoke(New ReadFrameHandler(AddressOf Me.ReadFrame), flag)
         Else
             Me.Comms.StartDate = DateTime.Now
             If Me.SerialPort1.IsOpen Then
@@ -78,7 +78,7 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs)
         MainForm.ActiveForm = Me
         Try
             Me.Comms.BuildChart()
@@ -107,7 +107,7 @@ Partial Public NotInheritable Class MainForm
         Me.ReadFrame(IntConstants.GetInt32(436) <> 0)
     End Sub
 
-    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
         Try
             ' The timer is stopped and disposed only in this case. Errors are ignored so that
             ' closing continues.

@@ -9,7 +9,7 @@ Partial Public NotInheritable Class MainForm
     ''' Any exception in the body is caught below and turned into a message box, so nothing
     ''' propagates to the caller.
     ''' </summary>
-    Private Sub HandleExportClick(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub Bt_COM_OPEN_Click(ByVal sender As Object, ByVal e As EventArgs)
         Try
             If SerialPort1.IsOpen Then
                 SerialPort1.Close()
@@ -47,7 +47,7 @@ Partial Public NotInheritable Class MainForm
     ''' SensorOffset is reset only when it equals the value read at register 504. CByte throws
     ''' OverflowException if the replacement value falls outside 0 to 255.
     ''' </summary>
-    Private Sub HandleModeChanged(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub Bt_COM_CLOSE_Click(ByVal sender As Object, ByVal e As EventArgs)
         If SensorOffset = RegisterReader.GetValue(504) Then
             SensorOffset = CByte(RegisterReader.GetValue(508))
             RadioButton_STOP.Checked = RegisterReader.GetValue(512) <> 0
@@ -78,7 +78,7 @@ Partial Public NotInheritable Class MainForm
     ''' StatusText is rebuilt only in the first branch. The other branch leaves it as it was and
     ''' changes PlayIndex instead.
     ''' </summary>
-    Private Sub HandleLoadState(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub CheckBox_FILE_SAVE_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox_FILE_SAVE.CheckState = RegisterReader.GetValue(548) Then
             Dim parts As String() = New String(RegisterReader.GetValue(552) - 1) {}
             ' Each index comes from a register and must lie inside the array above, or an
@@ -100,7 +100,7 @@ Partial Public NotInheritable Class MainForm
     ''' <summary>
     ''' Toggles ProductListForm: it is shown while the box is checked, otherwise hidden.
     ''' </summary>
-    Private Sub HandleRefreshClick(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub CheckBox_SensorList_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox_SensorList.Checked Then
             My.Forms.ProductListForm.Show()
         Else
@@ -112,7 +112,7 @@ Partial Public NotInheritable Class MainForm
     ''' The helper window is placed next to this form, offset on X only, before it is shown.
     ''' Otherwise it is hidden.
     ''' </summary>
-    Private Sub HandleDragMove(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub CheckBox_EXPANSION_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox_EXPANSION.Checked Then
             ' Only the X coordinate gets the register offset. Y below is copied from the form
             ' location unchanged.
@@ -130,7 +130,7 @@ Partial Public NotInheritable Class MainForm
     ''' <summary>
     ''' Both branches write to the same target and differ only in the register pair used.
     ''' </summary>
-    Private Sub HandleCheckChanged(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub CheckBox_OBJECT_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox_OBJECT.Checked Then
             Chart1.Series(RegisterReader.GetValue(596)).BorderWidth = RegisterReader.GetValue(600)
         Else
@@ -138,7 +138,7 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub HandleValueChanged(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub CheckBox_Sensor_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox_Sensor.Checked Then
             Chart1.Series(RegisterReader.GetValue(612)).BorderWidth = RegisterReader.GetValue(616)
         Else

@@ -61,7 +61,7 @@ Partial Public NotInheritable Class MainForm
     ''' The Object parameter matches single-argument callbacks such as WaitCallback and
     ''' TimerCallback. The Boolean flag for ReadFrame is carried in it.
     ''' </summary>
-    Private Sub HandleMessage(state As Object)
+    Private Sub PollTimer_Tick(state As Object)
         ' CBool turns Nothing into False, and a Boolean or a "True"/"False" string into that
         ' value. Any other value throws InvalidCastException here.
         ReadFrame(CBool(state))

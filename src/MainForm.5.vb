@@ -6,6 +6,6 @@ Partial Public NotInheritable Class MainForm
     ''' <summary>
     ''' Private delegate, so only MainForm code can use this callback type.
     ''' </summary>
-    Private Delegate Sub StateChangedHandler(State As Boolean)
+    Private Delegate Sub ReadFrameHandler(State As Boolean)
 
 End Class

@@ -1,6 +1,6 @@
 Partial Public NotInheritable Class MainForm
 
-    'NOTE: only the controls that the program's jobs use are laid out here.
+    'NOTE: only the controls that the program uses are laid out here.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim ChartArea1 As New DataVisualization.Charting.ChartArea()
@@ -187,15 +187,15 @@ Partial Public NotInheritable Class MainForm
         Me.Text = "Security"
         Me.ResumeLayout(False)
 
-        AddHandler Me.Load, AddressOf Me.OnFormLoad
-        AddHandler Me.FormClosing, AddressOf Me.OnFormClosing
+        AddHandler Me.Load, AddressOf Me.MainForm_Load
+        AddHandler Me.FormClosing, AddressOf Me.MainForm_FormClosing
         AddHandler Me.Bt_Find_COM.Click, AddressOf Me.OnRefreshClick
-        AddHandler Me.Bt_COM_OPEN.Click, AddressOf Me.HandleExportClick
-        AddHandler Me.Bt_COM_CLOSE.Click, AddressOf Me.HandleModeChanged
-        AddHandler Me.CheckBox_FILE_SAVE.CheckedChanged, AddressOf Me.HandleLoadState
-        AddHandler Me.CheckBox_SensorList.CheckedChanged, AddressOf Me.HandleRefreshClick
-        AddHandler Me.CheckBox_EXPANSION.CheckedChanged, AddressOf Me.HandleDragMove
-        AddHandler Me.CheckBox_OBJECT.CheckedChanged, AddressOf Me.HandleCheckChanged
-        AddHandler Me.CheckBox_Sensor.CheckedChanged, AddressOf Me.HandleValueChanged
+        AddHandler Me.Bt_COM_OPEN.Click, AddressOf Me.Bt_COM_OPEN_Click
+        AddHandler Me.Bt_COM_CLOSE.Click, AddressOf Me.Bt_COM_CLOSE_Click
+        AddHandler Me.CheckBox_FILE_SAVE.CheckedChanged, AddressOf Me.CheckBox_FILE_SAVE_CheckedChanged
+        AddHandler Me.CheckBox_SensorList.CheckedChanged, AddressOf Me.CheckBox_SensorList_CheckedChanged
+        AddHandler Me.CheckBox_EXPANSION.CheckedChanged, AddressOf Me.CheckBox_EXPANSION_CheckedChanged
+        AddHandler Me.CheckBox_OBJECT.CheckedChanged, AddressOf Me.CheckBox_OBJECT_CheckedChanged
+        AddHandler Me.CheckBox_Sensor.CheckedChanged, AddressOf Me.CheckBox_Sensor_CheckedChanged
     End Sub
 End Class

@@ -17,10 +17,10 @@ Partial Public NotInheritable Class MainForm
     Dim Comms As ChartSeriesBuilder = New ChartSeriesBuilder()
     Dim PollTimer As System.Threading.Timer
     ''' <summary>
-    ''' System.Threading.Timer runs this callback on a thread-pool thread, so HandleMessage must
+    ''' System.Threading.Timer runs this callback on a thread-pool thread, so PollTimer_Tick must
     ''' marshal to the UI thread before touching controls.
     ''' </summary>
-    Dim PollCallback As TimerCallback = New TimerCallback(AddressOf HandleMessage)
+    Dim PollCallback As TimerCallback = New TimerCallback(AddressOf PollTimer_Tick)
     ''' <summary>
     ''' Shared fields are common to every MainForm instance, not per window.
     ''' </summary>
