@@ -5,7 +5,7 @@ Imports System.Windows.Forms.DataVisualization.Charting ' for the charts
 ''' here is called.
 ''' </summary>
 Public NotInheritable Class ChartSeriesBuilder
-    Private _temps As New List(Of Single), _rpms As New List(Of Single),
+    Private _sensorTemps As New List(Of Single), _objectTemps As New List(Of Single),
             _maximum As Single
     Public StartDate As DateTime
 
@@ -28,11 +28,11 @@ Public NotInheritable Class ChartSeriesBuilder
     End Sub
 
     Public Sub UpdateSeries()
-        ' Only _temps is counted here. This relies on AddSample always adding to both lists, so
+        ' Only _sensorTemps is counted here. This relies on AddSample always adding to both lists, so
         ' the two lists stay the same length.
-        If _temps.Count <> 0 Then
-            _temps.Clear()
-            _rpms.Clear()
+        If _sensorTemps.Count <> 0 Then
+            _sensorTemps.Clear()
+            _objectTemps.Clear()
         End If
         ' StartDate must be set before the lines below, because the first points and the time-axis
         ' range are placed from it.
@@ -49,17 +49,17 @@ Public NotInheritable Class ChartSeriesBuilder
         timeAxis.Maximum = endDate.ToOADate()
     End Sub
 
-    Public Sub AddSample(ByRef RPM As Single, ByRef Temp As Single)
-        ' RPM and Temp are always appended together, which keeps the two lists in step.
-        _rpms.Add(RPM)
-        _temps.Add(Temp)
+    Public Sub AddSample(ByRef ObjectTemp As Single, ByRef SensorTemp As Single)
+        ' ObjectTemp and SensorTemp are always appended together, which keeps the two lists in step.
+        _objectTemps.Add(ObjectTemp)
+        _sensorTemps.Add(SensorTemp)
 
         ' When the two results are equal, the temperature branch runs. Either way the scale is the
         ' larger result plus a margin.
-        If _rpms.Max() > _temps.Max() Then
-            _maximum = _rpms.Max() + IntConstants.GetSingle(168)
+        If _objectTemps.Max() > _sensorTemps.Max() Then
+            _maximum = _objectTemps.Max() + IntConstants.GetSingle(168)
         Else
-            _maximum = _temps.Max() + IntConstants.GetSingle(172)
+            _maximum = _sensorTemps.Max() + IntConstants.GetSingle(172)
         End If
 
         My.Forms.MainForm.Chart1.ChartAreas(IntConstants.GetInt32(176)).AxisY.Maximum = _maximum
@@ -85,15 +85,15 @@ Public NotInheritable Class ChartSeriesBuilder
 
                 ' The lists are trimmed in the same pass as the chart series, so a given index
                 ' still refers to the same sample in both lists.
-                _temps.RemoveAt(IntConstants.GetInt32(232))
-                _rpms.RemoveAt(IntConstants.GetInt32(236))
+                _sensorTemps.RemoveAt(IntConstants.GetInt32(232))
+                _objectTemps.RemoveAt(IntConstants.GetInt32(236))
             Loop
         End If
 
         ' The newest sample is read back by an index derived from the list count, so both lists
         ' must still hold it after the trimming above.
-        My.Forms.MainForm.Chart1.Series(IntConstants.GetInt32(256)).Points.AddXY(StartDate.ToOADate(), _temps(_temps.Count - IntConstants.GetInt32(260)))
-        My.Forms.MainForm.Chart1.Series(IntConstants.GetInt32(264)).Points.AddXY(StartDate.ToOADate(), _rpms(_rpms.Count - IntConstants.GetInt32(268)))
+        My.Forms.MainForm.Chart1.Series(IntConstants.GetInt32(256)).Points.AddXY(StartDate.ToOADate(), _sensorTemps(_sensorTemps.Count - IntConstants.GetInt32(260)))
+        My.Forms.MainForm.Chart1.Series(IntConstants.GetInt32(264)).Points.AddXY(StartDate.ToOADate(), _objectTemps(_objectTemps.Count - IntConstants.GetInt32(268)))
 
         My.Forms.MainForm.Chart1.Invalidate()
     End Sub

@@ -51,8 +51,8 @@ Public Class EmissivityForm
                 CMD_Type = IRTM3400HT_Reading_Emiisivity
 
                 '----- Send Read Packet ---------
-                MainForm.Config.SendPacket(MainForm.FileSaveMode, MainForm.Config.ReadCommand, &H1C, 1)
-                MainForm.ExpansionCount = MainForm.ObjectThreshold
+                MainForm.Config.SendPacket(MainForm.DeviceId, MainForm.Config.ReadCommand, &H1C, 1)
+                MainForm.ReplyLength = MainForm.ReadReplyLength
 
                 Timer_100ms.Interval = 100
                 Timer_100ms.Start()
@@ -72,8 +72,8 @@ Public Class EmissivityForm
                     If (Val(TextBox_Modify_E_Value.Text) >= 0) = True And (Val(TextBox_Modify_E_Value.Text) <= 1) = True Then
 
                         CMD_Type = IRTM3400HT_Set_Emiisivity
-                        MainForm.Config.SendPacket(MainForm.FileSaveMode, MainForm.Config.WriteCommand, &H22, Val(TextBox_Modify_E_Value.Text) * 100)
-                        MainForm.ExpansionCount = MainForm.BaudIndex
+                        MainForm.Config.SendPacket(MainForm.DeviceId, MainForm.Config.WriteCommand, &H22, Val(TextBox_Modify_E_Value.Text) * 100)
+                        MainForm.ReplyLength = MainForm.SetReplyLength
 
                         Timer_100ms.Interval = 100
                         Timer_100ms.Start()
@@ -100,21 +100,21 @@ Public Class EmissivityForm
                 If Val(TextBox_ID.Text) > 255 Then
                     MessageBox.Show("Range 0 ~ 255 !!")
                 ElseIf Not String.IsNullOrEmpty(TextBox_ID.Text) Then
-                    MainForm.FileSaveMode = CByte(TextBox_ID.Text)
+                    MainForm.DeviceId = CByte(TextBox_ID.Text)
 
                     CMD_Type = IRTM340_Change_ID
                     ' Each command sets the expected reply length before the timer starts.
-                    MainForm.ExpansionCount = MainForm.SensorId
+                    MainForm.ReplyLength = MainForm.IdReplyLength
 
                     ' Unlike the read and set commands, this packet goes to address 0 rather than
-                    ' FileSaveMode.
-                    MainForm.Config.SendPacket(0, MainForm.Config.WriteCommand, &H24, MainForm.FileSaveMode)
+                    ' DeviceId.
+                    MainForm.Config.SendPacket(0, MainForm.Config.WriteCommand, &H24, MainForm.DeviceId)
 
                     Timer_100ms.Interval = 100
                     Timer_100ms.Start()
                 Else
-                    MainForm.FileSaveMode = 1
-                    TextBox_ID.Text = CStr(MainForm.FileSaveMode)
+                    MainForm.DeviceId = 1
+                    TextBox_ID.Text = CStr(MainForm.DeviceId)
                     MessageBox.Show("Enter a device ID!")
                 End If
             Else
@@ -136,9 +136,9 @@ Public Class EmissivityForm
 
             MainForm.FrameLength = CUShort(MainForm.SerialPort1.BytesToRead)
 
-            ' A reply is accepted only when exactly ExpansionCount bytes are waiting. Otherwise
+            ' A reply is accepted only when exactly ReplyLength bytes are waiting. Otherwise
             ' the buffer is cleared so stale bytes cannot be read as part of the next reply.
-            If MainForm.FrameLength = MainForm.ExpansionCount Then
+            If MainForm.FrameLength = MainForm.ReplyLength Then
 
                 ReDim MainForm.FrameBuffer(MainForm.FrameLength - 1)
                 MainForm.SerialPort1.Read(MainForm.FrameBuffer, 0, MainForm.FrameLength)
@@ -184,11 +184,11 @@ Public Class EmissivityForm
     End Sub
 
     Private Sub TextBox_ID_TextChanged(sender As Object, e As EventArgs) Handles TextBox_ID.TextChanged
-        ' An empty box, or an ID above 255, falls back to ID 1, so FileSaveMode always holds a value.
+        ' An empty box, or an ID above 255, falls back to ID 1, so DeviceId always holds a value.
         If String.IsNullOrEmpty(TextBox_ID.Text) OrElse Val(TextBox_ID.Text) > 255 Then
-            MainForm.FileSaveMode = 1
+            MainForm.DeviceId = 1
         Else
-            MainForm.FileSaveMode = CByte(TextBox_ID.Text)
+            MainForm.DeviceId = CByte(TextBox_ID.Text)
         End If
     End Sub
 End Class

@@ -10,12 +10,12 @@ Partial Public NotInheritable Class MainForm
             ' re-enters itself on the UI thread and blocks until that call finishes.
             Me.Invoke(New ReadFrameHandler(AddressOf Me.ReadFrame), flag)
         Else
-            Me.Comms.StartDate = DateTime.Now
+            Me.ChartBuilder.StartDate = DateTime.Now
             If Me.SerialPort1.IsOpen Then
                 Me.FrameLength = CUShort(Me.SerialPort1.BytesToRead)
-                ' Only a reply whose byte count matches ExpansionCount is parsed. Anything else is
+                ' Only a reply whose byte count matches ReplyLength is parsed. Anything else is
                 ' discarded so that leftover bytes do not merge with the next reply.
-                If Me.FrameLength = Me.ExpansionCount Then
+                If Me.FrameLength = Me.ReplyLength Then
                     Me.FrameBuffer = New Byte(Me.FrameLength - IntConstants.GetInt32(280)) {}
                     Me.SerialPort1.Read(Me.FrameBuffer, IntConstants.GetInt32(288), Me.FrameLength)
                     ' The checksum covers the frame minus its trailing checksum bytes. Those two
@@ -27,27 +27,27 @@ Partial Public NotInheritable Class MainForm
                     If Me.Config.CalculatedCrc = Me.Config.ReceivedCrc Then
                         ' Each reading is two frame bytes joined into one word and divided by a
                         ' scale constant.
-                        Me.FirstWord = Me.FrameBuffer(IntConstants.GetInt32(308))
-                        Me.PositionY = Me.FrameBuffer(IntConstants.GetInt32(312))
-                        Me.FirstWord <<= IntConstants.GetInt32(316)
-                        Me.OffsetValue = CSng((Me.FirstWord Or Me.PositionY) / IntConstants.GetDouble(320))
-                        Me.FirstWord = Me.FrameBuffer(IntConstants.GetInt32(328))
-                        Me.PositionY = Me.FrameBuffer(IntConstants.GetInt32(332))
-                        Me.FirstWord <<= IntConstants.GetInt32(336)
-                        Me.GainFactor = CSng((Me.FirstWord Or Me.PositionY) / IntConstants.GetDouble(340))
-                        Me.LB_OBJECT.Text = Format(Me.OffsetValue, ResourceStrings.GetString(189)).ToString()
-                        Me.LB_SENSOR.Text = Format(Me.GainFactor, ResourceStrings.GetString(189)).ToString()
-                        If Me.AutoPlay Then
-                            Me.LastMessage = Format(Me.PlayIndex, ResourceStrings.GetString(202)) & Format(Me.Comms.StartDate, ResourceStrings.GetString(219))
-                            Me.LastMessage &= ResourceStrings.GetString(276) & Format(Me.GainFactor, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(287) & Format(Me.OffsetValue, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(300)
-                            Me.PlayIndex += IntConstants.GetInt32(376)
-                            If Me.PlayIndex >= IntConstants.GetInt32(380) Then
-                                Me.PlayIndex = IntConstants.GetInt32(384)
+                        Me.HighByte = Me.FrameBuffer(IntConstants.GetInt32(308))
+                        Me.LowByte = Me.FrameBuffer(IntConstants.GetInt32(312))
+                        Me.HighByte <<= IntConstants.GetInt32(316)
+                        Me.ObjectTemperature = CSng((Me.HighByte Or Me.LowByte) / IntConstants.GetDouble(320))
+                        Me.HighByte = Me.FrameBuffer(IntConstants.GetInt32(328))
+                        Me.LowByte = Me.FrameBuffer(IntConstants.GetInt32(332))
+                        Me.HighByte <<= IntConstants.GetInt32(336)
+                        Me.SensorTemperature = CSng((Me.HighByte Or Me.LowByte) / IntConstants.GetDouble(340))
+                        Me.LB_OBJECT.Text = Format(Me.ObjectTemperature, ResourceStrings.GetString(189)).ToString()
+                        Me.LB_SENSOR.Text = Format(Me.SensorTemperature, ResourceStrings.GetString(189)).ToString()
+                        If Me.SaveToFile Then
+                            Me.LogLine = Format(Me.LineNumber, ResourceStrings.GetString(202)) & Format(Me.ChartBuilder.StartDate, ResourceStrings.GetString(219))
+                            Me.LogLine &= ResourceStrings.GetString(276) & Format(Me.SensorTemperature, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(287) & Format(Me.ObjectTemperature, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(300)
+                            Me.LineNumber += IntConstants.GetInt32(376)
+                            If Me.LineNumber >= IntConstants.GetInt32(380) Then
+                                Me.LineNumber = IntConstants.GetInt32(384)
                             End If
                             ' A failed log write is ignored so that polling and display keep
                             ' running.
                             Try
-                                File.AppendAllText(Me.StatusText, Me.LastMessage)
+                                File.AppendAllText(Me.LogFile, Me.LogLine)
                             Catch ex As Exception
                             End Try
                         End If
@@ -62,17 +62,17 @@ Partial Public NotInheritable Class MainForm
             Try
                 ' This runs on every tick, even with no reply or a bad one, so the chart repeats
                 ' the last values in that case.
-                Me.Comms.AddSample(Me.OffsetValue, Me.GainFactor)
+                Me.ChartBuilder.AddSample(Me.ObjectTemperature, Me.SensorTemperature)
             Catch ex2 As Exception
             End Try
             ' The next request goes out only after this read, so its reply is read on the
             ' following tick.
             If Me.SerialPort1.IsOpen Then
                 If Me.ProtocolType = 0 Then
-                    Me.Config.SendRequest(Me.FileSaveMode, Me.Config.PrimaryFunction, CUShort(IntConstants.GetInt32(388)), CUShort(IntConstants.GetInt32(392)))
+                    Me.Config.SendRequest(Me.DeviceId, Me.Config.PrimaryFunction, CUShort(IntConstants.GetInt32(388)), CUShort(IntConstants.GetInt32(392)))
                 Else
                     Me.ProtocolType = CByte(IntConstants.GetInt32(396))
-                    Me.Config.SendRequest(Me.FileSaveMode, Me.Config.SecondaryFunction, CUShort(IntConstants.GetInt32(400)), CUShort(IntConstants.GetInt32(404)))
+                    Me.Config.SendRequest(Me.DeviceId, Me.Config.SecondaryFunction, CUShort(IntConstants.GetInt32(400)), CUShort(IntConstants.GetInt32(404)))
                 End If
             End If
         End If
@@ -81,11 +81,11 @@ Partial Public NotInheritable Class MainForm
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs)
         MainForm.ActiveForm = Me
         Try
-            Me.Comms.BuildChart()
-            Me.Comms.UpdateSeries()
-            Me.PortName = Application.StartupPath.ToString() & ResourceStrings.GetString(324)
-            If Not Directory.Exists(Me.PortName) Then
-                Directory.CreateDirectory(Me.PortName)
+            Me.ChartBuilder.BuildChart()
+            Me.ChartBuilder.UpdateSeries()
+            Me.LogFolder = Application.StartupPath.ToString() & ResourceStrings.GetString(324)
+            If Not Directory.Exists(Me.LogFolder) Then
+                Directory.CreateDirectory(Me.LogFolder)
             End If
         Catch ex As Exception
         End Try
@@ -111,7 +111,7 @@ Partial Public NotInheritable Class MainForm
         Try
             ' The timer is stopped and disposed only in this case. Errors are ignored so that
             ' closing continues.
-            If Me.SensorOffset = IntConstants.GetInt32(440) Then
+            If Me.PlayState = IntConstants.GetInt32(440) Then
                 Me.PollTimer.Change(IntConstants.GetInt32(444), IntConstants.GetInt32(448))
                 Me.PollTimer.Dispose()
             End If
@@ -149,12 +149,12 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub RadioButton_PLAY_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton_PLAY.CheckedChanged
         If Me.RadioButton_PLAY.Checked Then
-            Me.SensorOffset = 1
-            Me.ExpansionCount = Me.DisplayMode
+            Me.PlayState = 1
+            Me.ReplyLength = Me.PollReplyLength
             Me.PollTimer.Change(0, Me.SampleInterval)
             Me.PictureBox7.Image = Me.PlayBitmap
         Else
-            Me.SensorOffset = 0
+            Me.PlayState = 0
             Me.PollTimer.Change(Threading.Timeout.Infinite, Threading.Timeout.Infinite)
             If Me.SerialPort1.IsOpen Then
                 Me.SerialPort1.DiscardInBuffer()

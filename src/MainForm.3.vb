@@ -44,12 +44,12 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     ''' <summary>
-    ''' SensorOffset is reset only when it equals the value read at register 504. CByte throws
+    ''' PlayState is reset only when it equals the value read at register 504. CByte throws
     ''' OverflowException if the replacement value falls outside 0 to 255.
     ''' </summary>
     Private Sub Bt_COM_CLOSE_Click(ByVal sender As Object, ByVal e As EventArgs)
-        If SensorOffset = RegisterReader.GetValue(504) Then
-            SensorOffset = CByte(RegisterReader.GetValue(508))
+        If PlayState = RegisterReader.GetValue(504) Then
+            PlayState = CByte(RegisterReader.GetValue(508))
             RadioButton_STOP.Checked = RegisterReader.GetValue(512) <> 0
         End If
         ' This runs before the validity check on both paths, including the early exit.
@@ -75,25 +75,25 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     ''' <summary>
-    ''' StatusText is rebuilt only in the first branch. The other branch leaves it as it was and
-    ''' changes PlayIndex instead.
+    ''' LogFile is rebuilt only in the first branch. The other branch leaves it as it was and
+    ''' changes LineNumber instead.
     ''' </summary>
     Private Sub CheckBox_FILE_SAVE_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox_FILE_SAVE.CheckState = RegisterReader.GetValue(548) Then
             Dim parts As String() = New String(RegisterReader.GetValue(552) - 1) {}
             ' Each index comes from a register and must lie inside the array above, or an
             ' IndexOutOfRangeException is raised.
-            parts(RegisterReader.GetValue(556)) = PortName
+            parts(RegisterReader.GetValue(556)) = LogFolder
             parts(RegisterReader.GetValue(560)) = Format(Date.Now, ResourceStrings.GetString(835))
             parts(RegisterReader.GetValue(564)) = Format(Date.Now.Hour, ResourceStrings.GetString(858))
             parts(RegisterReader.GetValue(568)) = Format(Date.Now.Minute, ResourceStrings.GetString(865))
             parts(RegisterReader.GetValue(572)) = Format(Date.Now.Second, ResourceStrings.GetString(872))
             parts(RegisterReader.GetValue(576)) = ResourceStrings.GetString(879)
-            StatusText = String.Concat(parts)
-            AutoPlay = RegisterReader.GetValue(580) <> 0
+            LogFile = String.Concat(parts)
+            SaveToFile = RegisterReader.GetValue(580) <> 0
         Else
-            PlayIndex = RegisterReader.GetValue(584)
-            AutoPlay = RegisterReader.GetValue(588) <> 0
+            LineNumber = RegisterReader.GetValue(584)
+            SaveToFile = RegisterReader.GetValue(588) <> 0
         End If
     End Sub
 
@@ -116,11 +116,11 @@ Partial Public NotInheritable Class MainForm
         If CheckBox_EXPANSION.Checked Then
             ' Only the X coordinate gets the register offset. Y below is copied from the form
             ' location unchanged.
-            ObjectOrigin.X = Me.Location.X + RegisterReader.GetValue(592)
-            ObjectOrigin.Y = Me.Location.Y
-            My.Forms.EmissivityForm.Location = ObjectOrigin
+            RomWindowLocation.X = Me.Location.X + RegisterReader.GetValue(592)
+            RomWindowLocation.Y = Me.Location.Y
+            My.Forms.EmissivityForm.Location = RomWindowLocation
             ' The cursor is moved to the same point the helper window was given.
-            Cursor.Position = ObjectOrigin
+            Cursor.Position = RomWindowLocation
             My.Forms.EmissivityForm.Show()
         Else
             My.Forms.EmissivityForm.Hide()

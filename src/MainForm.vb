@@ -14,7 +14,7 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Public Shared Shadows ActiveForm As MainForm
     Public Config As AppConfig = New AppConfig()
-    Dim Comms As ChartSeriesBuilder = New ChartSeriesBuilder()
+    Dim ChartBuilder As ChartSeriesBuilder = New ChartSeriesBuilder()
     Dim PollTimer As System.Threading.Timer
     ''' <summary>
     ''' System.Threading.Timer runs this callback on a thread-pool thread, so PollTimer_Tick must
@@ -29,45 +29,45 @@ Partial Public NotInheritable Class MainForm
     ''' These initializers run before the constructor body; CByte throws OverflowException for a
     ''' stored value outside 0 to 255, which aborts form construction.
     ''' </summary>
-    Public SensorId As Byte = CByte(RegisterReader.GetValue(3512))
-    Public BaudIndex As Byte = CByte(RegisterReader.GetValue(3516))
-    Public ObjectThreshold As Byte = CByte(RegisterReader.GetValue(3520))
+    Public IdReplyLength As Byte = CByte(RegisterReader.GetValue(3512))
+    Public SetReplyLength As Byte = CByte(RegisterReader.GetValue(3516))
+    Public ReadReplyLength As Byte = CByte(RegisterReader.GetValue(3520))
     Dim Shared LastCommand As Byte
     Dim Shared ErrorCode As Byte
     Dim Shared ReadyFlag As Byte
-    Dim SensorOffset As Byte = CByte(RegisterReader.GetValue(3524))
+    Dim PlayState As Byte = CByte(RegisterReader.GetValue(3524))
     Dim Shared MaxLimit As UShort
     Dim Shared MinLimit As UShort
     ''' <summary>
     ''' CUShort accepts only 0 to 65535; anything else throws here.
     ''' </summary>
     Dim SampleInterval As UShort = CUShort(RegisterReader.GetValue(3528))
-    Dim GainFactor As Single
-    Dim OffsetValue As Single
+    Dim SensorTemperature As Single
+    Dim ObjectTemperature As Single
     Public FrameLength As UShort
     Public FrameBuffer As Byte()
-    Public ExpansionCount As Integer
+    Public ReplyLength As Integer
 
-    Public FirstWord As Short
-    Public PositionY As Short
-    Public FileSaveMode As Byte = CByte(RegisterReader.GetValue(3532))
+    Public HighByte As Short
+    Public LowByte As Short
+    Public DeviceId As Byte = CByte(RegisterReader.GetValue(3532))
 
-    Dim PortName As String
-    Dim StatusText As String
+    Dim LogFolder As String
+    Dim LogFile As String
     ''' <summary>
-    ''' Any nonzero stored value turns auto play on.
+    ''' Any nonzero stored value turns saving to file on.
     ''' </summary>
-    Dim AutoPlay As Boolean = RegisterReader.GetValue(3536) <> 0
+    Dim SaveToFile As Boolean = RegisterReader.GetValue(3536) <> 0
     ''' <summary>
-    ''' Taken as stored, with no range check against the playlist.
+    ''' Taken as stored, with no range check.
     ''' </summary>
-    Dim PlayIndex As Integer = RegisterReader.GetValue(3540)
-    Dim LastMessage As String
-    Public DisplayMode As Byte = CByte(RegisterReader.GetValue(3544))
+    Dim LineNumber As Integer = RegisterReader.GetValue(3540)
+    Dim LogLine As String
+    Public PollReplyLength As Byte = CByte(RegisterReader.GetValue(3544))
     Dim ProtocolType As Byte = CByte(RegisterReader.GetValue(3548))
 
     Dim SensorOrigin As Point
-    Dim ObjectOrigin As Point
+    Dim RomWindowLocation As Point
 
     Dim PlayBitmap As Bitmap
     Dim StopBitmap As Bitmap
@@ -127,7 +127,7 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Public Sub New()
         SensorOrigin = New Point()
-        ObjectOrigin = New Point()
+        RomWindowLocation = New Point()
         PlayBitmap = New Bitmap(Resources2.usb_blue)
         StopBitmap = New Bitmap(Resources2.usb_red)
         InitializeComponent()
