@@ -51,7 +51,7 @@ Public Class EmissivityForm
                 CMD_Type = IRTM3400HT_Reading_Emiisivity
 
                 '----- Send Read Packet ---------
-                MainForm.Config.SendPacket(MainForm.DeviceId, MainForm.Config.ReadCommand, &H1C, 1)
+                MainForm.Config.SendPacket(MainForm.DeviceId, MainForm.Config.ReadCommand, IRTM3400HT_Reading_Emiisivity, 1)
                 MainForm.ReplyLength = MainForm.ReadReplyLength
 
                 Timer_100ms.Interval = 100
@@ -72,7 +72,7 @@ Public Class EmissivityForm
                     If (Val(TextBox_Modify_E_Value.Text) >= 0) = True And (Val(TextBox_Modify_E_Value.Text) <= 1) = True Then
 
                         CMD_Type = IRTM3400HT_Set_Emiisivity
-                        MainForm.Config.SendPacket(MainForm.DeviceId, MainForm.Config.WriteCommand, &H22, Val(TextBox_Modify_E_Value.Text) * 100)
+                        MainForm.Config.SendPacket(MainForm.DeviceId, MainForm.Config.WriteCommand, IRTM3400HT_Set_Emiisivity, Val(TextBox_Modify_E_Value.Text) * 100)
                         MainForm.ReplyLength = MainForm.SetReplyLength
 
                         Timer_100ms.Interval = 100
@@ -108,7 +108,7 @@ Public Class EmissivityForm
 
                     ' Unlike the read and set commands, this packet goes to address 0 rather than
                     ' DeviceId.
-                    MainForm.Config.SendPacket(0, MainForm.Config.WriteCommand, &H24, MainForm.DeviceId)
+                    MainForm.Config.SendPacket(0, MainForm.Config.WriteCommand, IRTM340_Change_ID, MainForm.DeviceId)
 
                     Timer_100ms.Interval = 100
                     Timer_100ms.Start()
@@ -144,7 +144,7 @@ Public Class EmissivityForm
                 MainForm.SerialPort1.Read(MainForm.FrameBuffer, 0, MainForm.FrameLength)
 
                 ' The checksum covers every byte except the last two.
-                MainForm.Config.CalculatedCrc = CUShort(MainForm.Config.ComputeCrc(MainForm.FrameBuffer, CUShort(MainForm.FrameLength - 2)))
+                MainForm.Config.CalculatedCrc = MainForm.Config.ComputeCrc(MainForm.FrameBuffer, CUShort(MainForm.FrameLength - 2))
                 ' The received checksum is big-endian: bytes &H01, &H2C give &H012C = 300.
                 MainForm.Config.ReceivedCrc = MainForm.FrameBuffer(MainForm.FrameLength - 2)
                 MainForm.Config.ReceivedCrc <<= 8

@@ -20,7 +20,7 @@ Partial Public NotInheritable Class MainForm
                     Me.SerialPort1.Read(Me.FrameBuffer, IntConstants.GetInt32(288), Me.FrameLength)
                     ' The checksum covers the frame minus its trailing checksum bytes. Those two
                     ' bytes are then shifted and OR'd into one value to compare against it.
-                    Me.Config.CalculatedCrc = CUShort(Me.Config.ComputeCrc(Me.FrameBuffer, CUShort(Me.FrameLength - IntConstants.GetInt32(292))))
+                    Me.Config.CalculatedCrc = Me.Config.ComputeCrc(Me.FrameBuffer, CUShort(Me.FrameLength - IntConstants.GetInt32(292)))
                     Me.Config.ReceivedCrc = Me.FrameBuffer(Me.FrameLength - IntConstants.GetInt32(296))
                     Me.Config.ReceivedCrc <<= IntConstants.GetInt32(300)
                     Me.Config.ReceivedCrc = Me.Config.ReceivedCrc Or Me.FrameBuffer(Me.FrameLength - IntConstants.GetInt32(304))
@@ -35,11 +35,11 @@ Partial Public NotInheritable Class MainForm
                         Me.LowByte = Me.FrameBuffer(IntConstants.GetInt32(332))
                         Me.HighByte <<= IntConstants.GetInt32(336)
                         Me.SensorTemperature = CSng((Me.HighByte Or Me.LowByte) / IntConstants.GetDouble(340))
-                        Me.LB_OBJECT.Text = Format(Me.ObjectTemperature, ResourceStrings.GetString(189)).ToString()
-                        Me.LB_SENSOR.Text = Format(Me.SensorTemperature, ResourceStrings.GetString(189)).ToString()
+                        Me.LB_OBJECT.Text = Format(Me.ObjectTemperature, ResourceStrings.GetString(189))
+                        Me.LB_SENSOR.Text = Format(Me.SensorTemperature, ResourceStrings.GetString(189))
                         If Me.SaveToFile Then
                             Me.LogLine = Format(Me.LineNumber, ResourceStrings.GetString(202)) & Format(Me.ChartBuilder.StartDate, ResourceStrings.GetString(219))
-                            Me.LogLine &= ResourceStrings.GetString(276) & Format(Me.SensorTemperature, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(287) & Format(Me.ObjectTemperature, ResourceStrings.GetString(189)).ToString() & ResourceStrings.GetString(300)
+                            Me.LogLine &= ResourceStrings.GetString(276) & Format(Me.SensorTemperature, ResourceStrings.GetString(189)) & ResourceStrings.GetString(287) & Format(Me.ObjectTemperature, ResourceStrings.GetString(189)) & ResourceStrings.GetString(300)
                             Me.LineNumber += IntConstants.GetInt32(376)
                             If Me.LineNumber >= IntConstants.GetInt32(380) Then
                                 Me.LineNumber = IntConstants.GetInt32(384)
@@ -83,7 +83,7 @@ Partial Public NotInheritable Class MainForm
         Try
             Me.ChartBuilder.BuildChart()
             Me.ChartBuilder.UpdateSeries()
-            Me.LogFolder = Application.StartupPath.ToString() & ResourceStrings.GetString(324)
+            Me.LogFolder = Application.StartupPath & ResourceStrings.GetString(324)
             If Not Directory.Exists(Me.LogFolder) Then
                 Directory.CreateDirectory(Me.LogFolder)
             End If
