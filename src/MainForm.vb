@@ -128,8 +128,8 @@ Partial Public NotInheritable Class MainForm
     Public Sub New()
         SensorOrigin = New Point()
         RomWindowLocation = New Point()
-        PlayBitmap = New Bitmap(Resources2.usb_blue)
-        StopBitmap = New Bitmap(Resources2.usb_red)
+        PlayBitmap = New Bitmap(Resources.usb_blue)
+        StopBitmap = New Bitmap(Resources.usb_red)
         InitializeComponent()
     End Sub
 End Class
