@@ -54,7 +54,7 @@ Public NotInheritable Class ChartSeriesBuilder
         _objectTemps.Add(ObjectTemp)
         _sensorTemps.Add(SensorTemp)
 
-        ' When the two results are equal, the temperature branch runs. Either way the scale is the
+        ' When the two results are equal, the sensor branch runs. Either way the scale is the
         ' larger result plus a margin.
         If _objectTemps.Max() > _sensorTemps.Max() Then
             _maximum = _objectTemps.Max() + IntConstants.GetSingle(168)
